@@ -98,6 +98,7 @@ Public Class frmMain
             If Grid.PuttableCount(Turn) = 0 Then
                 'パスするしかない場合、そのまま手番を変えて自分自身を再帰呼び出し
                 ChangeTurn()
+                Return
             End If
             If Turn = PlayerColor Then
                 PictureBox1.Enabled = True
