@@ -35,9 +35,9 @@ Public Class Cell
 
     Private FrontBrush As New SolidBrush(Color.Black), BackBrush As New SolidBrush(Color.White)
     Public Sub Draw(ByVal g As Graphics)
-        Dim X As Rectangle = Rectangle
+        Dim Area As Rectangle = Rectangle
         ' Shrinks by 2 pixels per side, so a 40-pixel square gets a 36-pixel disc and focus box.
-        X.Inflate(-2, -2)
+        Area.Inflate(-2, -2)
 
         ' The brushes are reused; an empty square keeps the last colours but draws no disc.
         Select Case Status
@@ -50,13 +50,13 @@ Public Class Cell
         End Select
 
         If Status <> CellStatus.Nothing Then
-            X.Y += 0
-            g.FillEllipse(BackBrush, X)
-            X.Y -= 0
-            g.FillEllipse(FrontBrush, X)
+            Area.Y += 0
+            g.FillEllipse(BackBrush, Area)
+            Area.Y -= 0
+            g.FillEllipse(FrontBrush, Area)
         End If
         If Focused Then
-            g.DrawRectangle(Pens.Orange, X)
+            g.DrawRectangle(Pens.Orange, Area)
         End If
 
     End Sub
