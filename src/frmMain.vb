@@ -164,22 +164,22 @@ Public Class frmMain
     Private Sub btnRandom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRandom.Click
         Dim Y As Integer
         Dim X As Integer
-        Dim r As Integer
-        Dim rk As Random
+        Dim Threshold As Integer
+        Dim Randomizer As Random
         ' Resets the board to the chosen size's starting position before scattering stones.
         Call rdCellSize_CheckedChanged(Nothing, Nothing)
-        r = 10
-        rk = New Random
+        Threshold = 10
+        Randomizer = New Random
         For Y = 0 To (Grid.YCount - 1)
             For X = 0 To Grid.XCount - 1
                 ' Only empty cells change, so the starting stones stay.
                 If Grid.Cells(X, Y).Status = CellStatus.Nothing Then
                     ' Next(1, 200) returns 1 to 199, so a cell turns black with chance 9/199
                     ' (about 4.5%). White is tried only when black was not chosen, about 4.3%.
-                    If rk.Next(1, 200) < r Then
+                    If Randomizer.Next(1, 200) < Threshold Then
                         Grid.Cells(X, Y).Status = CellStatus.Black
                     Else
-                        If rk.Next(1, 200) < r Then
+                        If Randomizer.Next(1, 200) < Threshold Then
                             Grid.Cells(X, Y).Status = CellStatus.White
                         End If
                     End If
