@@ -4,7 +4,7 @@ Public Class frmMain
     Private Turn As CellStatus = CellStatus.Black     '現在の手番
     Private PlayerColor As CellStatus = CellStatus.Black     'プレイヤーの色
     '起動時の処理
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Grid.Initialize()                               '初期化
         lblBlackCount.Text = Grid.Count(CellStatus.Black)       '黒を数える
         lblWhiteCount.Text = Grid.Count(CellStatus.White)       '白を数える
