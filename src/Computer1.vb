@@ -3,12 +3,12 @@ Imports System.Drawing.Point
 Public Class Computer1
     Implements IComputer
 
-    Sub New(ByVal Grid As ReverseGrid, ByVal Standard As CellStatus)
+    Sub New(ByVal Grid As ReverseGrid, ByVal ComputerColor As CellStatus)
         Me.Grid = Grid
-        Me.Standard = Standard
+        Me.ComputerColor = ComputerColor
     End Sub
     Private Grid As ReverseGrid
-    Public Standard As CellStatus
+    Public ComputerColor As CellStatus
 
     ''' <summary>
     ''' Plays the first legal move, row by row from the top, left to right. With no legal move the
@@ -17,8 +17,8 @@ Public Class Computer1
     Public Sub Put() Implements IComputer.Put
         For Y As Integer = 0 To Grid.YCount - 1
             For X As Integer = 0 To Grid.XCount - 1
-                If Grid.CanPut(Standard, X, Y) Then
-                    Grid.Put(Standard, X, Y)
+                If Grid.CanPut(ComputerColor, X, Y) Then
+                    Grid.Put(ComputerColor, X, Y)
                     Return
                 End If
             Next
